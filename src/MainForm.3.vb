@@ -1,0 +1,119 @@
+Imports System.ComponentModel
+
+Partial Public NotInheritable Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Private Sub SaveFileOk(ByVal sender As Object, ByVal e As CancelEventArgs)
+        ' Encoding.UTF8 makes the writer emit a byte-order mark when it starts a new file.
+        Dim fs As System.IO.StreamWriter = New System.IO.StreamWriter(Me.SaveDialog.FileName, CBool(ConstantTable.GetInt32(3496)), System.Text.Encoding.UTF8)
+
+        Dim rowIndex As Integer = ConstantTable.GetInt32(3500)
+        Dim lastRow As Integer = Me.ResultsGrid.Rows.Count - ConstantTable.GetInt32(3504)
+        Do While rowIndex <= lastRow
+            ' Each cue is the row index offset by a constant, then the two time cells joined by
+            ' one separator, then the text cell. The line ends with the same separator resource
+            ' twice.
+            fs.WriteLine(
+            rowIndex + ConstantTable.GetInt32(3508) & ResourceStrings.GetString(9639) & Me.ResultsGrid.Rows(rowIndex).Cells(ConstantTable.GetInt32(3512)).Value & ResourceStrings.GetString(9644) & Me.ResultsGrid.Rows(rowIndex).Cells(ConstantTable.GetInt32(3516)).Value & ResourceStrings.GetString(9639) & Me.ResultsGrid.Rows(rowIndex).Cells(ConstantTable.GetInt32(3520)).Value & ResourceStrings.GetString(9639) & ResourceStrings.GetString(9639))
+            rowIndex += ConstantTable.GetInt32(3524)
+        Loop
+        fs.Flush()
+        fs.Close()
+
+        Dim aaa = MessageBox.Show(ResourceStrings.GetString(10132))
+    End Sub
+
+    Private Sub EnableAveragesWithNotes(ByVal sender As Object, ByVal e As EventArgs)
+        ' This only acts while ForwardCheckBox is checked, so clearing it leaves BackwardsCheckBox
+        ' as it is.
+        If Me.ForwardCheckBox.Checked Then
+            Me.BackwardsCheckBox.Checked = CBool(ConstantTable.GetInt32(3528))
+        End If
+    End Sub
+
+    Private Sub EnableNotesWithAverages(ByVal sender As Object, ByVal e As EventArgs)
+        If Me.BackwardsCheckBox.Checked Then
+            Me.ForwardCheckBox.Checked = CBool(ConstantTable.GetInt32(3532))
+        End If
+    End Sub
+
+    Private Sub SetTotalsAndHeadersFromCounts(ByVal sender As Object, ByVal e As EventArgs)
+        ' The start-point boxes follow the same rule: checking one sets the other two, and
+        ' unchecking changes nothing.
+        If Me.FromTopCheckBox.Checked Then
+            Me.FromCurrentCheckBox.Checked = CBool(ConstantTable.GetInt32(3536))
+            Me.CurrentCheckBox.Checked = CBool(ConstantTable.GetInt32(3540))
+        End If
+    End Sub
+
+    Private Sub SetCountsAndHeadersFromTotals(ByVal sender As Object, ByVal e As EventArgs)
+        If Me.FromCurrentCheckBox.Checked Then
+            Me.FromTopCheckBox.Checked = CBool(ConstantTable.GetInt32(3544))
+            Me.CurrentCheckBox.Checked = CBool(ConstantTable.GetInt32(3548))
+        End If
+    End Sub
+
+    Private Sub SetCountsAndTotalsFromHeaders(ByVal sender As Object, ByVal e As EventArgs)
+        If Me.CurrentCheckBox.Checked Then
+            Me.FromTopCheckBox.Checked = CBool(ConstantTable.GetInt32(3552))
+            Me.FromCurrentCheckBox.Checked = CBool(ConstantTable.GetInt32(3556))
+        End If
+    End Sub
+
+    Private Sub ComputeAndExportSeries(ByVal sender As Object, ByVal e As EventArgs)
+        Dim number As Double
+        Try
+            number = CDbl(Me.StartValue.Value)
+        Catch ex As Exception
+            Dim aaa = MessageBox.Show(ResourceStrings.GetString(10181))
+            Exit Sub
+        End Try
+
+        ' The direction group is tested before the start-point group, so only the first failing
+        ' group's message is shown.
+        If (If(Me.ForwardCheckBox.Checked, 1, 0) = ConstantTable.GetInt32(3560)) And (If(Me.BackwardsCheckBox.Checked, 1, 0) = ConstantTable.GetInt32(3564)) Then
+            MessageBox.Show(ResourceStrings.GetString(10252))
+        ElseIf (If(Me.FromTopCheckBox.Checked, 1, 0) = ConstantTable.GetInt32(3568)) And (If(Me.FromCurrentCheckBox.Checked, 1, 0) = ConstantTable.GetInt32(3572)) And (If(Me.CurrentCheckBox.Checked, 1, 0) = ConstantTable.GetInt32(3576)) Then
+            Dim aaa = MessageBox.Show(ResourceStrings.GetString(10341))
+        Else
+            Dim text As Double
+            Try
+                text = CDbl(Me.StartValue.Value)
+                Dim hours As Integer = ConstantTable.GetInt32(3580)
+                Dim minutes As Integer = ConstantTable.GetInt32(3584)
+                Dim seconds As Double = ConstantTable.GetDouble(3588)
+                Dim msec As Integer = ConstantTable.GetInt32(3596)
+                ' Do...Loop While always runs its body once, so this flag is what keeps the
+                ' minutes loop from running when no whole unit can be taken from text.
+                Dim k As Boolean = (If(Not (text >= ConstantTable.GetDouble(3600)), 1, 0) = ConstantTable.GetInt32(3608))
+                If k Then
+                    Do
+                        minutes = minutes + ConstantTable.GetInt32(3612)
+                        text = text - ConstantTable.GetDouble(3616)
+                        k = (If(text < ConstantTable.GetDouble(3624), 1, 0) = ConstantTable.GetInt32(3632))
+                    Loop While k
+                End If
+                ' CStr follows the current culture, so this separator must match it. When it is
+                ' absent, InStr returns 0 and the Left call below throws, and the empty Catch then
+                ' ends the method with no message.
+                Dim dotPos As Integer = InStr(CStr(text), ResourceStrings.GetString(10513), CType(ConstantTable.GetInt32(3636), CompareMethod))
+                seconds = Val(Strings.Left(CStr(text), dotPos - ConstantTable.GetInt32(3640)))
+                msec = CInt(Mid(CStr(Math.Round(text, ConstantTable.GetInt32(3644))), dotPos + ConstantTable.GetInt32(3648)))
+                ' The same guard as above applies to the hours loop. Minutes are only carried into
+                ' hours after seconds and msec have been read, so the carry never changes the text
+                ' they come from.
+                k = (If(minutes < ConstantTable.GetInt32(3652), 1, 0) = ConstantTable.GetInt32(3656))
+                If k Then
+                    Do
+                        hours = hours + ConstantTable.GetInt32(3660)
+                        minutes = minutes - ConstantTable.GetInt32(3664)
+                        k = (If(minutes < ConstantTable.GetInt32(3668), 1, 0) = ConstantTable.GetInt32(3672))
+                    Loop While k
+                End If
+                Dim aaa = MessageBox.Show(hours & ResourceStrings.GetString(9226) & minutes & ResourceStrings.GetString(9226) & seconds & ResourceStrings.GetString(9226) & msec)
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+
+End Class
