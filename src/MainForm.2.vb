@@ -77,6 +77,17 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
+    ''' <summary>
+    ''' Readies the entry for the next row: it becomes the current row, and the boxes are emptied.
+    ''' </summary>
+    Private Sub OnLoadDefaults(ByVal sender As Object, ByVal e As EventArgs)
+        ResultsGrid.CurrentCell = ResultsGrid.Rows(ResultsGrid.CurrentRow.Index + 1).Cells(1)
+        For Each timeBox As NumericUpDown In New NumericUpDown() {FirstRangeBox, DelayUpDown, CountUpDown, FourthRangeBox, EndInput, IntervalUpDown}
+            timeBox.Value = 0
+        Next
+        NoteBox.Clear()
+    End Sub
+
     Private Sub OnExportClicked(ByVal sender As Object, ByVal e As EventArgs)
 
         Dim writer As System.IO.StreamWriter

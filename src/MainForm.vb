@@ -21,6 +21,15 @@ Partial Public Class MainForm
     Friend WithEvents ResultsGrid As System.Windows.Forms.DataGridView
     Friend WithEvents FileDialog As System.Windows.Forms.OpenFileDialog
 
+    ' SearchForm reaches the grid as PathSource.MainView.LineList.Grid.
+    Friend ReadOnly LineList As MainForm = Me
+
+    Friend ReadOnly Property Grid As DataGridView
+        Get
+            Return ResultsGrid
+        End Get
+    End Property
+
     ''' <summary>
     ''' Reads the stored setting and, on one value, writes it back before setting the check boxes.
     ''' </summary>
@@ -70,6 +79,13 @@ Partial Public Class MainForm
 
         Catch ex As Exception
         End Try
+    End Sub
+
+    Private Sub RemoveEmptySubs(ByVal sender As Object, ByVal e As EventArgs)
+        ' Backwards, so a removal does not shift the rows still to be checked.
+        For rowIndex As Integer = ResultsGrid.Rows.Count - 2 To 0 Step -1
+            If Trim(ResultsGrid.Rows(rowIndex).Cells(3).Value.ToString()) = "" Then SelfHolder079.Call(ResultsGrid.Rows, rowIndex)
+        Next
     End Sub
 
 
