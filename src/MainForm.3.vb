@@ -93,12 +93,12 @@ Partial Public NotInheritable Class MainForm
                         k = (If(text < ConstantTable.GetDouble(3624), 1, 0) = ConstantTable.GetInt32(3632))
                     Loop While k
                 End If
-                ' CStr follows the current culture, so this separator must match it. When it is
-                ' absent, InStr returns 0 and the Left call below throws, and the empty Catch then
-                ' ends the method with no message.
-                Dim dotPos As Integer = InStr(CStr(text), ResourceStrings.GetString(10513), CType(ConstantTable.GetInt32(3636), CompareMethod))
+                ' Format follows the current culture, so this separator must match it. "0.000" always
+                ' writes it, so a whole number of seconds has one too, and the three digits after it
+                ' are the milliseconds.
+                Dim dotPos As Integer = InStr(Format(text, "0.000"), ResourceStrings.GetString(10513), CType(ConstantTable.GetInt32(3636), CompareMethod))
                 seconds = Val(Strings.Left(CStr(text), dotPos - ConstantTable.GetInt32(3640)))
-                msec = CInt(Mid(CStr(Math.Round(text, ConstantTable.GetInt32(3644))), dotPos + ConstantTable.GetInt32(3648)))
+                msec = CInt(Mid(Format(Math.Round(text, ConstantTable.GetInt32(3644)), "0.000"), dotPos + ConstantTable.GetInt32(3648)))
                 ' The same guard as above applies to the hours loop. Minutes are only carried into
                 ' hours after seconds and msec have been read, so the carry never changes the text
                 ' they come from.

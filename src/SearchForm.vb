@@ -26,7 +26,7 @@ Public NotInheritable Class SearchForm
             ' Scans from FindLine to the last row and never wraps back to the top.
             For i As Integer = FindLine To PathSource.MainView.LineList.Grid.Rows.Count - 1
                 If PathSource.MainView.LineList.Grid.Rows(i).Cells(3).Value.ToString().Contains(FindTextBox.Text) Then
-                    PathSource.MainView.LineList.Grid.Rows(i).Cells(3).Selected = True
+                    PathSource.MainView.LineList.Grid.CurrentCell = PathSource.MainView.LineList.Grid.Rows(i).Cells(3)
                     FindLine = PathSource.MainView.LineList.Grid.CurrentRow.Index + 1
                     Return
                 End If
