@@ -2,18 +2,16 @@ Imports Microsoft.Win32
 
 Public Class OptionsTests
 
-    Private Const SettingKey As String = "HKEY_CURRENT_USER\Software\Subtitle Editor"
-
     <Fact>
     Public Sub StartWritesTheDefaultOverAnEmptySettingAndChecksForwardAndFromTop()
-        Registry.SetValue(SettingKey, "#594", "")
+        Registry.SetValue(SettingsKey, "#594", "")
         Using form As MainForm = OpenMainForm()
-            Assert.Equal("#3369", Registry.GetValue(SettingKey, "#594", Nothing))
+            Assert.Equal("#3369", Registry.GetValue(SettingsKey, "#594", Nothing))
             Assert.True(form.ForwardCheckBox.Checked And form.FromTopCheckBox.Checked)
         End Using
-        Registry.SetValue(SettingKey, "#594", "kept")
+        Registry.SetValue(SettingsKey, "#594", "kept")
         OpenMainForm().Dispose()
-        Assert.Equal("kept", Registry.GetValue(SettingKey, "#594", Nothing))
+        Assert.Equal("kept", Registry.GetValue(SettingsKey, "#594", Nothing))
     End Sub
 
     <Fact>

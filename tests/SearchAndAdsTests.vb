@@ -2,8 +2,6 @@ Imports Microsoft.Win32
 
 Public Class SearchAndAdsTests
 
-    Private Const AdsKey As String = "HKEY_CURRENT_USER\Software\Subtitle Editor"
-
     <Fact>
     Public Sub FindGoesFromMatchToMatchAndEscapeCloses()
         Using form As MainForm = OpenFile(WriteFile(Sample))
@@ -24,7 +22,7 @@ Public Class SearchAndAdsTests
 
     <Fact>
     Public Sub AdListShowsAddsAndSavesTheStoredWords()
-        Registry.SetValue(AdsKey, "Ads", "one" & vbCrLf & "two" & vbCrLf)
+        Registry.SetValue(SettingsKey, "Ads", "one" & vbCrLf & "two" & vbCrLf)
         Dim words = Function(ads As AdsForm) Lines(ads.AdsGrid)
         Using form As MainForm = OpenMainForm()
             Dim shown As String() = Nothing, added As String() = Nothing, message As String = Nothing, storedAfterSpaces As Object = Nothing
@@ -33,7 +31,7 @@ Public Class SearchAndAdsTests
                        shown = words(ads)
                        ads.AdTextBox.Text = "   "
                        message = MessageOf(AddressOf ads.AddButton.PerformClick)
-                       storedAfterSpaces = Registry.GetValue(AdsKey, "Ads", Nothing)
+                       storedAfterSpaces = Registry.GetValue(SettingsKey, "Ads", Nothing)
                        ads.AdTextBox.Text = "three"
                        ads.AddButton.PerformClick()
                        added = words(ads)
@@ -45,7 +43,7 @@ Public Class SearchAndAdsTests
             Assert.Equal("Από log", message)
             Assert.Equal("one" & vbCrLf & "two" & vbCrLf, storedAfterSpaces)
             Assert.Equal({"one", "two", "three"}, added)
-            Assert.Equal("uno" & vbCrLf & "two" & vbCrLf & "three" & vbCrLf, Registry.GetValue(AdsKey, "Ads", Nothing))
+            Assert.Equal("uno" & vbCrLf & "two" & vbCrLf & "three" & vbCrLf, Registry.GetValue(SettingsKey, "Ads", Nothing))
         End Using
     End Sub
 

@@ -21,8 +21,7 @@ Public Class SubtitleJobsTests
     <Fact>
     Public Sub OpenOfAFileThatDoesNotParseLeavesTheGridEmpty()
         Using form As MainForm = OpenFile(WriteFile(Sample))
-            Answer(Sub(dialog) PickFile(form.FileDialog, WriteFile("1" & vbCrLf & "no times")).PerformClick())
-            form.NewMenuItem.PerformClick()
+            OpenWith(form, WriteFile("1" & vbCrLf & "no times"))
             Assert.Empty(Lines(form.ResultsGrid))
         End Using
     End Sub
@@ -66,16 +65,21 @@ Public Class SubtitleJobsTests
         End Using
     End Sub
 
+    ''' <summary>Writes an older export beside the file at path and gives back its name.</summary>
+    Private Shared Function WriteOlderExport(ByVal path As String) As String
+        Dim exported As String = path.Replace(".srt", ".export.srt")
+        File.WriteAllText(exported, "older export")
+        Return exported
+    End Function
+
     <Fact>
     Public Sub ExportWritesSubRipBesideTheOpenedFileThatOpensAgain()
         Dim path As String = WriteFile(Sample)
-        Dim exported As String = path.Replace(".srt", ".export.srt")
-        File.WriteAllText(exported, "older export")
+        Dim exported As String = WriteOlderExport(path)
         Using form As MainForm = OpenFile(path)
             Assert.Equal("#9655" & exported, MessageOf(AddressOf form.ExportMenuItem.PerformClick))
             Assert.StartsWith("1" & vbCrLf & "00:00:01,000 --> 00:00:02,000" & vbCrLf & "Hello" & vbCrLf, File.ReadAllText(exported))
-            Answer(Sub(dialog) PickFile(form.FileDialog, exported).PerformClick())
-            form.NewMenuItem.PerformClick()
+            OpenWith(form, exported)
             Assert.Equal(SampleLines, Lines(form.ResultsGrid))
         End Using
     End Sub
@@ -83,8 +87,7 @@ Public Class SubtitleJobsTests
     <Fact>
     Public Sub ExportThatCannotDeleteTheOlderExportShowsTheErrorAndWritesNothing()
         Dim path As String = WriteFile(Sample)
-        Dim exported As String = path.Replace(".srt", ".export.srt")
-        File.WriteAllText(exported, "older export")
+        Dim exported As String = WriteOlderExport(path)
         Process.Start("chattr", "+i " & exported).WaitForExit()
         Try
             Using form As MainForm = OpenFile(path)
@@ -105,8 +108,7 @@ Public Class SubtitleJobsTests
             form.SaveAsMenuItem.PerformClick()
             Assert.Equal("#10132", message)
             Assert.Equal(New Byte() {&HEF, &HBB, &HBF, &H31}, File.ReadAllBytes(saved).Take(4).ToArray())
-            Answer(Sub(dialog) PickFile(form.FileDialog, saved).PerformClick())
-            form.NewMenuItem.PerformClick()
+            OpenWith(form, saved)
             Assert.Equal(SampleLines, Lines(form.ResultsGrid))
         End Using
     End Sub

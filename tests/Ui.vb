@@ -9,6 +9,9 @@ Imports System.Reflection
 ''' </summary>
 Friend Module Ui
 
+    ''' <summary>The registry key of the stored setting and of the ad list.</summary>
+    Friend Const SettingsKey As String = "HKEY_CURRENT_USER\Software\Subtitle Editor"
+
     Friend Const Sample As String = "1" & vbCrLf & "00:00:01,000 --> 00:00:02,000" & vbCrLf & "Hello" & vbCrLf & vbCrLf &
         "2" & vbCrLf & "00:00:03,000 --> 00:00:04,000" & vbCrLf & "First line" & vbCrLf & "second line" & vbCrLf & vbCrLf &
         "3" & vbCrLf & "00:00:05,000 --> 00:00:06,000" & vbCrLf & "Bye" & vbCrLf
@@ -30,10 +33,15 @@ Friend Module Ui
     ''' <summary>The main window with the file at path opened through its Open menu item.</summary>
     Friend Function OpenFile(ByVal path As String) As MainForm
         Dim form As MainForm = OpenMainForm()
-        Answer(Sub(dialog) PickFile(form.FileDialog, path).PerformClick())
-        form.NewMenuItem.PerformClick()
+        OpenWith(form, path)
         Return form
     End Function
+
+    ''' <summary>Opens the file at path through the form's Open menu item.</summary>
+    Friend Sub OpenWith(ByVal form As MainForm, ByVal path As String)
+        Answer(Sub(dialog) PickFile(form.FileDialog, path).PerformClick())
+        form.NewMenuItem.PerformClick()
+    End Sub
 
     ''' <summary>Types path into the file dialog and gives back its Open or Save button.</summary>
     Friend Function PickFile(ByVal dialog As FileDialog, ByVal path As String) As Button
