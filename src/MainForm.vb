@@ -78,6 +78,7 @@ Partial Public Class MainForm
             SingletonHolder88.Invoke(SelfHolder026.Invoke(SingletonHolder120.Invoke(ResultsGrid), ConstantTable.GetValue(2632)), ConstantTable.GetValue(2636) <> 0)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

@@ -19,9 +19,12 @@ Public Class SubtitleJobsTests
     End Sub
 
     <Fact>
-    Public Sub OpenOfAFileThatDoesNotParseLeavesTheGridEmpty()
+    Public Sub OpenOfAFileThatDoesNotParseSaysSoAndLeavesTheGridEmpty()
         Using form As MainForm = OpenFile(WriteFile(Sample))
-            OpenWith(form, WriteFile("1" & vbCrLf & "no times"))
+            Dim message As String = Nothing
+            Answer(Sub(dialog) message = MessageOf(AddressOf PickFile(form.FileDialog, WriteFile("1" & vbCrLf & "no times")).PerformClick))
+            form.NewMenuItem.PerformClick()
+            Assert.NotNull(message)
             Assert.Empty(Lines(form.ResultsGrid))
         End Using
     End Sub
