@@ -21,32 +21,23 @@ Partial Public Class MainForm
     Friend WithEvents ResultsGrid As System.Windows.Forms.DataGridView
     Friend WithEvents FileDialog As System.Windows.Forms.OpenFileDialog
 
-    ' SearchForm reaches the grid as PathSource.MainView.LineList.Grid.
-    Friend ReadOnly LineList As MainForm = Me
-
-    Friend ReadOnly Property Grid As DataGridView
-        Get
-            Return ResultsGrid
-        End Get
-    End Property
-
     ''' <summary>
     ''' Reads the stored setting and, on one value, writes it back before setting the check boxes.
     ''' </summary>
     Private Sub UpdateOptionStates(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim settingValue As String = SelfHolder076.Run(SelfHolder004.Invoke(SingletonHolder95.Invoke(PathSource.Value), ResourceStrings.GetString(499), ResourceStrings.GetString(594), ""))
-        If SelfHolder133.Run(settingValue, "", ConstantTable.GetValue(2568) <> 0) = ConstantTable.GetValue(2572) Then SelfHolder129.Invoke(SingletonHolder95.Invoke(PathSource.Value), ResourceStrings.GetString(499), ResourceStrings.GetString(594), ResourceStrings.GetString(3369))
+        Dim settingValue As String = CStr(My.Computer.Registry.GetValue(ResourceStrings.GetString(499), ResourceStrings.GetString(594), ""))
+        If CompilerServices.Operators.CompareString(settingValue, "", ConstantTable.GetValue(2568) <> 0) = ConstantTable.GetValue(2572) Then My.Computer.Registry.SetValue(ResourceStrings.GetString(499), ResourceStrings.GetString(594), ResourceStrings.GetString(3369))
         ' These check box states come from constants alone, not from the setting value read above.
-        SelfHolder106.Invoke(ForwardCheckBox, ConstantTable.GetValue(2576) <> 0)
-        SelfHolder106.Invoke(FromTopCheckBox, ConstantTable.GetValue(2580) <> 0)
+        ForwardCheckBox.Checked = ConstantTable.GetValue(2576) <> 0
+        FromTopCheckBox.Checked = ConstantTable.GetValue(2580) <> 0
     End Sub
 
     Private Sub BrowseSubtitleFile(ByVal sender As Object, ByVal e As System.EventArgs)
-        SelfHolder001.Invoke(FileDialog, ResourceStrings.GetString(9087))
-        SelfHolder078.Invoke(FileDialog, ResourceStrings.GetString(9126))
+        FileDialog.Title = ResourceStrings.GetString(9087)
+        FileDialog.Filter = ResourceStrings.GetString(9126)
         ' Cleared each time so the dialog does not start from the last chosen name.
-        FileNameSetter.Invoke(FileDialog, "")
-        Dim result As System.Windows.Forms.DialogResult = SingletonHolder127.Invoke(FileDialog)
+        FileDialog.FileName = ""
+        Dim result As System.Windows.Forms.DialogResult = FileDialog.ShowDialog()
     End Sub
 
     ''' <summary>
@@ -57,25 +48,25 @@ Partial Public Class MainForm
         Try
             ' Unbinding first means a file that fails to parse leaves the grid empty rather than
             ' showing the previous file's entries.
-            SelfHolder016.Invoke(ResultsGrid, Nothing)
+            ResultsGrid.DataSource = Nothing
             Dim datatableSubs As DataTable
             Dim clsSubtitles As New SubtitleParser
-            datatableSubs = clsSubtitles.ParseFile(SingletonHolder69.Invoke(FileDialog))
-            SelfHolder138.Invoke(QuaternarySentinel.Invoke(ResultsGrid))
-            SelfHolder016.Invoke(ResultsGrid, datatableSubs)
+            datatableSubs = clsSubtitles.ParseFile(FileDialog.FileName)
+            ResultsGrid.Rows.Clear()
+            ResultsGrid.DataSource = datatableSubs
             ' Column layout is applied after binding, since the columns it looks up come from the
             ' bound table.
-            SelfHolder096.Invoke(SelfHolder026.Invoke(SingletonHolder120.Invoke(ResultsGrid), ConstantTable.GetValue(2584)), CType(ConstantTable.GetValue(2588), System.Windows.Forms.DataGridViewAutoSizeColumnMode))
-            SelfHolder096.Invoke(SelfHolder026.Invoke(SingletonHolder120.Invoke(ResultsGrid), ConstantTable.GetValue(2592)), CType(ConstantTable.GetValue(2596), System.Windows.Forms.DataGridViewAutoSizeColumnMode))
-            SelfHolder096.Invoke(SelfHolder026.Invoke(SingletonHolder120.Invoke(ResultsGrid), ConstantTable.GetValue(2600)), CType(ConstantTable.GetValue(2604), System.Windows.Forms.DataGridViewAutoSizeColumnMode))
-            SelfHolder096.Invoke(SelfHolder026.Invoke(SingletonHolder120.Invoke(ResultsGrid), ConstantTable.GetValue(2608)), CType(ConstantTable.GetValue(2612), System.Windows.Forms.DataGridViewAutoSizeColumnMode))
-            ColumnAlignSetter.Invoke(SelfHolder012.Invoke(SelfHolder026.Invoke(SingletonHolder120.Invoke(ResultsGrid), ConstantTable.GetValue(2616))), CType(ConstantTable.GetValue(2620), System.Windows.Forms.DataGridViewTriState))
+            ResultsGrid.Columns(ConstantTable.GetValue(2584)).AutoSizeMode = CType(ConstantTable.GetValue(2588), System.Windows.Forms.DataGridViewAutoSizeColumnMode)
+            ResultsGrid.Columns(ConstantTable.GetValue(2592)).AutoSizeMode = CType(ConstantTable.GetValue(2596), System.Windows.Forms.DataGridViewAutoSizeColumnMode)
+            ResultsGrid.Columns(ConstantTable.GetValue(2600)).AutoSizeMode = CType(ConstantTable.GetValue(2604), System.Windows.Forms.DataGridViewAutoSizeColumnMode)
+            ResultsGrid.Columns(ConstantTable.GetValue(2608)).AutoSizeMode = CType(ConstantTable.GetValue(2612), System.Windows.Forms.DataGridViewAutoSizeColumnMode)
+            ResultsGrid.Columns(ConstantTable.GetValue(2616)).DefaultCellStyle.WrapMode = CType(ConstantTable.GetValue(2620), System.Windows.Forms.DataGridViewTriState)
             clsSubtitles.Release()
             ' Reached only when parsing and grid setup did not throw, so the file name is used
             ' only for a file that loaded.
-            SelfHolder027.Invoke(Me, SingletonHolder82.Run(ResourceStrings.GetString(9153), SingletonHolder69.Invoke(FileDialog)))
-            SingletonHolder88.Invoke(SelfHolder026.Invoke(SingletonHolder120.Invoke(ResultsGrid), ConstantTable.GetValue(2624)), ConstantTable.GetValue(2628) <> 0)
-            SingletonHolder88.Invoke(SelfHolder026.Invoke(SingletonHolder120.Invoke(ResultsGrid), ConstantTable.GetValue(2632)), ConstantTable.GetValue(2636) <> 0)
+            Me.Text = ResourceStrings.GetString(9153) & FileDialog.FileName
+            ResultsGrid.Columns(ConstantTable.GetValue(2624)).ReadOnly = ConstantTable.GetValue(2628) <> 0
+            ResultsGrid.Columns(ConstantTable.GetValue(2632)).ReadOnly = ConstantTable.GetValue(2636) <> 0
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -85,8 +76,15 @@ Partial Public Class MainForm
     Private Sub RemoveEmptySubs(ByVal sender As Object, ByVal e As EventArgs)
         ' Backwards, so a removal does not shift the rows still to be checked.
         For rowIndex As Integer = ResultsGrid.Rows.Count - 2 To 0 Step -1
-            If Trim(ResultsGrid.Rows(rowIndex).Cells(3).Value.ToString()) = "" Then SelfHolder079.Call(ResultsGrid.Rows, rowIndex)
+            If Trim(ResultsGrid.Rows(rowIndex).Cells(3).Value.ToString()) = "" Then RemoveRow(ResultsGrid.Rows, rowIndex)
         Next
+    End Sub
+
+    ' A bound row goes by deleting its item from the bound table, as RemoveAt does on .NET;
+    ' under Mono, RemoveAt on a bound grid only takes the row out of view.
+    Private Shared Sub RemoveRow(ByVal rows As DataGridViewRowCollection, ByVal index As Integer)
+        Dim item As DataRowView = TryCast(rows(index).DataBoundItem, DataRowView)
+        If item Is Nothing Then rows.RemoveAt(index) Else item.Delete()
     End Sub
 
 

@@ -12,7 +12,7 @@ Public NotInheritable Class SearchForm
     Private Sub SearchForm_Closed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Closed
         Try
             ' With no current row this throws, and the next search restarts at row 0.
-            FindLine = PathSource.MainView.LineList.Grid.CurrentRow.Index
+            FindLine = My.Forms.MainForm.ResultsGrid.CurrentRow.Index
         Catch ex As System.Exception
             FindLine = 0
             Beep()
@@ -24,10 +24,10 @@ Public NotInheritable Class SearchForm
     Private Sub FindButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindButton.Click
         Try
             ' Scans from FindLine to the last row and never wraps back to the top.
-            For i As Integer = FindLine To PathSource.MainView.LineList.Grid.Rows.Count - 1
-                If PathSource.MainView.LineList.Grid.Rows(i).Cells(3).Value.ToString().Contains(FindTextBox.Text) Then
-                    PathSource.MainView.LineList.Grid.CurrentCell = PathSource.MainView.LineList.Grid.Rows(i).Cells(3)
-                    FindLine = PathSource.MainView.LineList.Grid.CurrentRow.Index + 1
+            For i As Integer = FindLine To My.Forms.MainForm.ResultsGrid.Rows.Count - 1
+                If My.Forms.MainForm.ResultsGrid.Rows(i).Cells(3).Value.ToString().Contains(FindTextBox.Text) Then
+                    My.Forms.MainForm.ResultsGrid.CurrentCell = My.Forms.MainForm.ResultsGrid.Rows(i).Cells(3)
+                    FindLine = My.Forms.MainForm.ResultsGrid.CurrentRow.Index + 1
                     Return
                 End If
             Next
