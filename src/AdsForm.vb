@@ -25,9 +25,7 @@ Public NotInheritable Class AdsForm
         AdTextBox.Focus()
         Dim parser As New SubtitleParser
         Try
-            Dim ArI As New ArrayList
-            ArI.Clear()
-            ArI = parser.sPlit(CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Subtitle Editor", "Ads", "")))
+            Dim ArI As ArrayList = parser.sPlit(CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Subtitle Editor", "Ads", "")))
             For i As Integer = 0 To ArI.Count - 1
                 AdsGrid.Rows.Add()
                 AdsGrid.Rows.Item(AdsGrid.Rows.Count - 1).Cells.Item(0).Value = ArI(i)
@@ -39,7 +37,7 @@ Public NotInheritable Class AdsForm
         Dim ady As String
         ' Only spaces are stripped, so tabs or line breaks still count as input.
         If Replace(AdTextBox.Text, " ", "") = "" Then
-            Dim er As DialogResult = MessageBox.Show("Από log")
+            MessageBox.Show("Από log")
         Else
             ady = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Subtitle Editor", "Ads", ""))
             If ady = "" Then

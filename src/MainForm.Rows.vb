@@ -98,7 +98,7 @@ Partial Public NotInheritable Class MainForm
             Try
                 IO.File.Delete(Replace(Replace(Me.Text, ResourceStrings.GetString(9153), "", ConstantTable.GetValue(3164), ConstantTable.GetValue(3168), ConstantTable.GetValue(3172)), ResourceStrings.GetString(9511), ResourceStrings.GetString(9520), ConstantTable.GetValue(3176), ConstantTable.GetValue(3180), ConstantTable.GetValue(3184)))
             Catch ex As Exception
-                Dim failResult As DialogResult = MessageBox.Show(ResourceStrings.GetString(9541) & Replace(Replace(Me.Text, ResourceStrings.GetString(9153), "", ConstantTable.GetValue(3188), ConstantTable.GetValue(3192), ConstantTable.GetValue(3196)), ResourceStrings.GetString(9511), ResourceStrings.GetString(9520), ConstantTable.GetValue(3200), ConstantTable.GetValue(3204), ConstantTable.GetValue(3208)) & ResourceStrings.GetString(9560))
+                MessageBox.Show(ResourceStrings.GetString(9541) & Replace(Replace(Me.Text, ResourceStrings.GetString(9153), "", ConstantTable.GetValue(3188), ConstantTable.GetValue(3192), ConstantTable.GetValue(3196)), ResourceStrings.GetString(9511), ResourceStrings.GetString(9520), ConstantTable.GetValue(3200), ConstantTable.GetValue(3204), ConstantTable.GetValue(3208)) & ResourceStrings.GetString(9560))
                 Exit Sub
             End Try
         End If
@@ -125,7 +125,7 @@ Partial Public NotInheritable Class MainForm
 
         ' The confirmation is shown only after every row has been written and the writer call has
         ' returned.
-        Dim doneResult As DialogResult = MessageBox.Show(ResourceStrings.GetString(9655) & Replace(Replace(Me.Text, ResourceStrings.GetString(9153), "", ConstantTable.GetValue(3268), ConstantTable.GetValue(3272), ConstantTable.GetValue(3276)), ResourceStrings.GetString(9511), ResourceStrings.GetString(9520), ConstantTable.GetValue(3280), ConstantTable.GetValue(3284), ConstantTable.GetValue(3288)))
+        MessageBox.Show(ResourceStrings.GetString(9655) & Replace(Replace(Me.Text, ResourceStrings.GetString(9153), "", ConstantTable.GetValue(3268), ConstantTable.GetValue(3272), ConstantTable.GetValue(3276)), ResourceStrings.GetString(9511), ResourceStrings.GetString(9520), ConstantTable.GetValue(3280), ConstantTable.GetValue(3284), ConstantTable.GetValue(3288)))
 
     End Sub
 

@@ -20,7 +20,7 @@ Partial Public NotInheritable Class MainForm
         fs.Flush()
         fs.Close()
 
-        Dim aaa = MessageBox.Show(ResourceStrings.GetString(10132))
+        MessageBox.Show(ResourceStrings.GetString(10132))
     End Sub
 
     Private Sub EnableAveragesWithNotes(ByVal sender As Object, ByVal e As EventArgs)
@@ -65,7 +65,7 @@ Partial Public NotInheritable Class MainForm
         Try
             number = CDbl(Me.StartValue.Value)
         Catch ex As Exception
-            Dim aaa = MessageBox.Show(ResourceStrings.GetString(10181))
+            MessageBox.Show(ResourceStrings.GetString(10181))
             Exit Sub
         End Try
 
@@ -74,7 +74,7 @@ Partial Public NotInheritable Class MainForm
         If (If(Me.ForwardCheckBox.Checked, 1, 0) = ConstantTable.GetInt32(3560)) And (If(Me.BackwardsCheckBox.Checked, 1, 0) = ConstantTable.GetInt32(3564)) Then
             MessageBox.Show(ResourceStrings.GetString(10252))
         ElseIf (If(Me.FromTopCheckBox.Checked, 1, 0) = ConstantTable.GetInt32(3568)) And (If(Me.FromCurrentCheckBox.Checked, 1, 0) = ConstantTable.GetInt32(3572)) And (If(Me.CurrentCheckBox.Checked, 1, 0) = ConstantTable.GetInt32(3576)) Then
-            Dim aaa = MessageBox.Show(ResourceStrings.GetString(10341))
+            MessageBox.Show(ResourceStrings.GetString(10341))
         Else
             Dim text As Double
             Try
@@ -110,7 +110,7 @@ Partial Public NotInheritable Class MainForm
                         k = (If(minutes < ConstantTable.GetInt32(3668), 1, 0) = ConstantTable.GetInt32(3672))
                     Loop While k
                 End If
-                Dim aaa = MessageBox.Show(hours & ResourceStrings.GetString(9226) & minutes & ResourceStrings.GetString(9226) & seconds & ResourceStrings.GetString(9226) & msec)
+                MessageBox.Show(hours & ResourceStrings.GetString(9226) & minutes & ResourceStrings.GetString(9226) & seconds & ResourceStrings.GetString(9226) & msec)
             Catch ex As Exception
             End Try
         End If

@@ -37,7 +37,7 @@ Partial Public Class MainForm
         FileDialog.Filter = ResourceStrings.GetString(9126)
         ' Cleared each time so the dialog does not start from the last chosen name.
         FileDialog.FileName = ""
-        Dim result As System.Windows.Forms.DialogResult = FileDialog.ShowDialog()
+        FileDialog.ShowDialog()
     End Sub
 
     ''' <summary>
