@@ -3,18 +3,18 @@ Public NotInheritable Class AdsForm
     ''' Errors are swallowed so a failed save never blocks closing.
     ''' </summary>
     Private Sub AdsForm_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim fIle As String = ""
+        Dim words As String = ""
         Try
             For i As Integer = 0 To AdsGrid.Rows.Count - 1
-                If fIle = "" Then
-                    fIle = AdsGrid.Rows.Item(i).Cells.Item(0).Value & vbCrLf
+                If words = "" Then
+                    words = AdsGrid.Rows.Item(i).Cells.Item(0).Value & vbCrLf
                 Else
-                    fIle = fIle & AdsGrid.Rows.Item(i).Cells.Item(0).Value & vbCrLf
+                    words = words & AdsGrid.Rows.Item(i).Cells.Item(0).Value & vbCrLf
                 End If
             Next
             ' Each word ends with CRLF, e.g. "a" and "b" save as "a\r\nb\r\n", matching what
             ' OnAddClick appends.
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Subtitle Editor", "Ads", fIle)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Subtitle Editor", "Ads", words)
         Catch ex As Exception
         End Try
     End Sub
@@ -25,27 +25,27 @@ Public NotInheritable Class AdsForm
         AdTextBox.Focus()
         Dim parser As New SubtitleParser
         Try
-            Dim ArI As ArrayList = parser.sPlit(CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Subtitle Editor", "Ads", "")))
-            For i As Integer = 0 To ArI.Count - 1
+            Dim words As ArrayList = parser.Split(CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Subtitle Editor", "Ads", "")))
+            For i As Integer = 0 To words.Count - 1
                 AdsGrid.Rows.Add()
-                AdsGrid.Rows.Item(AdsGrid.Rows.Count - 1).Cells.Item(0).Value = ArI(i)
+                AdsGrid.Rows.Item(AdsGrid.Rows.Count - 1).Cells.Item(0).Value = words(i)
             Next
         Catch ex As Exception
         End Try
     End Sub
     Public Sub OnAddClick(sender As Object, e As EventArgs) Handles AddButton.Click
-        Dim ady As String
+        Dim words As String
         ' Only spaces are stripped, so tabs or line breaks still count as input.
         If Replace(AdTextBox.Text, " ", "") = "" Then
             MessageBox.Show("Από log")
         Else
-            ady = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Subtitle Editor", "Ads", ""))
-            If ady = "" Then
-                ady = AdTextBox.Text & vbCrLf
+            words = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Subtitle Editor", "Ads", ""))
+            If words = "" Then
+                words = AdTextBox.Text & vbCrLf
             Else
-                ady = ady & AdTextBox.Text & vbCrLf
+                words = words & AdTextBox.Text & vbCrLf
             End If
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Subtitle Editor", "Ads", ady)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Subtitle Editor", "Ads", words)
             ' Reloading rebuilds the grid from the stored value, showing the new word and clearing
             ' the text box.
             AdsForm_Load(sender, e)

@@ -32,12 +32,12 @@ Partial Class MainForm
         Me.MainTabs = New System.Windows.Forms.TabControl()
         Me.SubtitlesTabPage = New System.Windows.Forms.TabPage()
         Me.ResultsGrid = New System.Windows.Forms.DataGridView()
-        Me.FirstRangeBox = New System.Windows.Forms.NumericUpDown()
-        Me.DelayUpDown = New System.Windows.Forms.NumericUpDown()
-        Me.CountUpDown = New System.Windows.Forms.NumericUpDown()
-        Me.FourthRangeBox = New System.Windows.Forms.NumericUpDown()
-        Me.EndInput = New System.Windows.Forms.NumericUpDown()
-        Me.IntervalUpDown = New System.Windows.Forms.NumericUpDown()
+        Me.StartHoursUpDown = New System.Windows.Forms.NumericUpDown()
+        Me.StartMinutesUpDown = New System.Windows.Forms.NumericUpDown()
+        Me.StartSecondsUpDown = New System.Windows.Forms.NumericUpDown()
+        Me.EndHoursUpDown = New System.Windows.Forms.NumericUpDown()
+        Me.EndMinutesUpDown = New System.Windows.Forms.NumericUpDown()
+        Me.EndSecondsUpDown = New System.Windows.Forms.NumericUpDown()
         Me.NoteBox = New System.Windows.Forms.TextBox()
         Me.AddButton = New System.Windows.Forms.Button()
         Me.OptionsTabPage = New System.Windows.Forms.TabPage()
@@ -86,12 +86,12 @@ Partial Class MainForm
         'SubtitlesTabPage
         '
         Me.SubtitlesTabPage.Controls.Add(Me.ResultsGrid)
-        Me.SubtitlesTabPage.Controls.Add(Me.FirstRangeBox)
-        Me.SubtitlesTabPage.Controls.Add(Me.DelayUpDown)
-        Me.SubtitlesTabPage.Controls.Add(Me.CountUpDown)
-        Me.SubtitlesTabPage.Controls.Add(Me.FourthRangeBox)
-        Me.SubtitlesTabPage.Controls.Add(Me.EndInput)
-        Me.SubtitlesTabPage.Controls.Add(Me.IntervalUpDown)
+        Me.SubtitlesTabPage.Controls.Add(Me.StartHoursUpDown)
+        Me.SubtitlesTabPage.Controls.Add(Me.StartMinutesUpDown)
+        Me.SubtitlesTabPage.Controls.Add(Me.StartSecondsUpDown)
+        Me.SubtitlesTabPage.Controls.Add(Me.EndHoursUpDown)
+        Me.SubtitlesTabPage.Controls.Add(Me.EndMinutesUpDown)
+        Me.SubtitlesTabPage.Controls.Add(Me.EndSecondsUpDown)
         Me.SubtitlesTabPage.Controls.Add(Me.NoteBox)
         Me.SubtitlesTabPage.Controls.Add(Me.AddButton)
         Me.SubtitlesTabPage.Name = "SubtitlesTabPage"
@@ -107,13 +107,13 @@ Partial Class MainForm
         '
         'Start and end boxes: hours, minutes, seconds
         '
-        Me.FirstRangeBox.Location = New System.Drawing.Point(6, 316)
-        Me.DelayUpDown.Location = New System.Drawing.Point(66, 316)
-        Me.CountUpDown.Location = New System.Drawing.Point(126, 316)
-        Me.FourthRangeBox.Location = New System.Drawing.Point(206, 316)
-        Me.EndInput.Location = New System.Drawing.Point(266, 316)
-        Me.IntervalUpDown.Location = New System.Drawing.Point(326, 316)
-        For Each timeBox As System.Windows.Forms.NumericUpDown In New System.Windows.Forms.NumericUpDown() {Me.FirstRangeBox, Me.DelayUpDown, Me.CountUpDown, Me.FourthRangeBox, Me.EndInput, Me.IntervalUpDown}
+        Me.StartHoursUpDown.Location = New System.Drawing.Point(6, 316)
+        Me.StartMinutesUpDown.Location = New System.Drawing.Point(66, 316)
+        Me.StartSecondsUpDown.Location = New System.Drawing.Point(126, 316)
+        Me.EndHoursUpDown.Location = New System.Drawing.Point(206, 316)
+        Me.EndMinutesUpDown.Location = New System.Drawing.Point(266, 316)
+        Me.EndSecondsUpDown.Location = New System.Drawing.Point(326, 316)
+        For Each timeBox As System.Windows.Forms.NumericUpDown In New System.Windows.Forms.NumericUpDown() {Me.StartHoursUpDown, Me.StartMinutesUpDown, Me.StartSecondsUpDown, Me.EndHoursUpDown, Me.EndMinutesUpDown, Me.EndSecondsUpDown}
             timeBox.Anchor = CType(System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
             timeBox.Size = New System.Drawing.Size(50, 20)
         Next
@@ -223,13 +223,13 @@ Partial Class MainForm
         AddHandler Me.FindMenuItem.Click, Sub() My.Forms.SearchForm.ShowDialog()
         AddHandler Me.AdsMenuItem.Click, Sub() My.Forms.AdsForm.ShowDialog()
         AddHandler Me.AddButton.Click, AddressOf Me.OnAddClicked
-        AddHandler Me.ResultsGrid.KeyDown, AddressOf Me.OnKeyDown
-        AddHandler Me.ForwardCheckBox.CheckedChanged, AddressOf Me.EnableAveragesWithNotes
-        AddHandler Me.BackwardsCheckBox.CheckedChanged, AddressOf Me.EnableNotesWithAverages
-        AddHandler Me.FromTopCheckBox.CheckedChanged, AddressOf Me.SetTotalsAndHeadersFromCounts
-        AddHandler Me.FromCurrentCheckBox.CheckedChanged, AddressOf Me.SetCountsAndHeadersFromTotals
-        AddHandler Me.CurrentCheckBox.CheckedChanged, AddressOf Me.SetCountsAndTotalsFromHeaders
-        AddHandler Me.GoButton.Click, AddressOf Me.ComputeAndExportSeries
+        AddHandler Me.ResultsGrid.KeyDown, AddressOf Me.ResultsGrid_KeyDown
+        AddHandler Me.ForwardCheckBox.CheckedChanged, AddressOf Me.ForwardCheckBox_CheckedChanged
+        AddHandler Me.BackwardsCheckBox.CheckedChanged, AddressOf Me.BackwardsCheckBox_CheckedChanged
+        AddHandler Me.FromTopCheckBox.CheckedChanged, AddressOf Me.FromTopCheckBox_CheckedChanged
+        AddHandler Me.FromCurrentCheckBox.CheckedChanged, AddressOf Me.FromCurrentCheckBox_CheckedChanged
+        AddHandler Me.CurrentCheckBox.CheckedChanged, AddressOf Me.CurrentCheckBox_CheckedChanged
+        AddHandler Me.GoButton.Click, AddressOf Me.GoButton_Click
 
     End Sub
     Friend WithEvents MainMenu As System.Windows.Forms.MenuStrip

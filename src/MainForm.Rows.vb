@@ -2,12 +2,12 @@ Partial Public NotInheritable Class MainForm
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents NoteBox As TextBox
-    Friend WithEvents CountUpDown As NumericUpDown
-    Friend WithEvents DelayUpDown As NumericUpDown
-    Friend WithEvents FirstRangeBox As NumericUpDown
-    Friend WithEvents IntervalUpDown As NumericUpDown
-    Friend WithEvents EndInput As NumericUpDown
-    Friend WithEvents FourthRangeBox As NumericUpDown
+    Friend WithEvents StartSecondsUpDown As NumericUpDown
+    Friend WithEvents StartMinutesUpDown As NumericUpDown
+    Friend WithEvents StartHoursUpDown As NumericUpDown
+    Friend WithEvents EndSecondsUpDown As NumericUpDown
+    Friend WithEvents EndMinutesUpDown As NumericUpDown
+    Friend WithEvents EndHoursUpDown As NumericUpDown
 
     ''' <summary>
     ''' Builds the start and end text from six up-down controls and adds them, with the note, as
@@ -21,43 +21,43 @@ Partial Public NotInheritable Class MainForm
 
         ' Each control's value is compared against a threshold. Values below it take a different
         ' string than those at or above it, so both branches of each pair must change together.
-        If Decimal.Compare(FirstRangeBox.Value, New Decimal(ConstantTable.GetValue(3068))) < ConstantTable.GetValue(3072) Then
-            startText = ResourceStrings.GetString(9229) & FirstRangeBox.Value
+        If Decimal.Compare(StartHoursUpDown.Value, New Decimal(ConstantTable.GetValue(3068))) < ConstantTable.GetValue(3072) Then
+            startText = ResourceStrings.GetString(9229) & StartHoursUpDown.Value
         Else
-            startText = CStr(FirstRangeBox.Value)
+            startText = CStr(StartHoursUpDown.Value)
         End If
 
-        If Decimal.Compare(DelayUpDown.Value, New Decimal(ConstantTable.GetValue(3076))) < ConstantTable.GetValue(3080) Then
-            ' The start text is built in order from FirstRangeBox, then DelayUpDown, then
-            ' CountUpDown. Reordering these blocks changes the text written into the grid.
-            startText = startText & ResourceStrings.GetString(9232) & DelayUpDown.Value
+        If Decimal.Compare(StartMinutesUpDown.Value, New Decimal(ConstantTable.GetValue(3076))) < ConstantTable.GetValue(3080) Then
+            ' The start text is built in order from StartHoursUpDown, then StartMinutesUpDown, then
+            ' StartSecondsUpDown. Reordering these blocks changes the text written into the grid.
+            startText = startText & ResourceStrings.GetString(9232) & StartMinutesUpDown.Value
         Else
-            startText = startText & ResourceStrings.GetString(9226) & DelayUpDown.Value
+            startText = startText & ResourceStrings.GetString(9226) & StartMinutesUpDown.Value
         End If
 
-        If Decimal.Compare(CountUpDown.Value, New Decimal(ConstantTable.GetValue(3084))) < ConstantTable.GetValue(3088) Then
-            startText = startText & ResourceStrings.GetString(9232) & CountUpDown.Value
+        If Decimal.Compare(StartSecondsUpDown.Value, New Decimal(ConstantTable.GetValue(3084))) < ConstantTable.GetValue(3088) Then
+            startText = startText & ResourceStrings.GetString(9232) & StartSecondsUpDown.Value
         Else
-            startText = startText & ResourceStrings.GetString(9226) & CountUpDown.Value
+            startText = startText & ResourceStrings.GetString(9226) & StartSecondsUpDown.Value
         End If
 
-        ' The end text follows the same pattern from FourthRangeBox, EndInput and IntervalUpDown.
-        If Decimal.Compare(FourthRangeBox.Value, New Decimal(ConstantTable.GetValue(3092))) < ConstantTable.GetValue(3096) Then
-            endText = ResourceStrings.GetString(9229) & FourthRangeBox.Value
+        ' The end text follows the same pattern from EndHoursUpDown, EndMinutesUpDown and EndSecondsUpDown.
+        If Decimal.Compare(EndHoursUpDown.Value, New Decimal(ConstantTable.GetValue(3092))) < ConstantTable.GetValue(3096) Then
+            endText = ResourceStrings.GetString(9229) & EndHoursUpDown.Value
         Else
-            endText = CStr(FourthRangeBox.Value)
+            endText = CStr(EndHoursUpDown.Value)
         End If
 
-        If Decimal.Compare(EndInput.Value, New Decimal(ConstantTable.GetValue(3100))) < ConstantTable.GetValue(3104) Then
-            endText = endText & ResourceStrings.GetString(9232) & EndInput.Value
+        If Decimal.Compare(EndMinutesUpDown.Value, New Decimal(ConstantTable.GetValue(3100))) < ConstantTable.GetValue(3104) Then
+            endText = endText & ResourceStrings.GetString(9232) & EndMinutesUpDown.Value
         Else
-            endText = endText & ResourceStrings.GetString(9226) & EndInput.Value
+            endText = endText & ResourceStrings.GetString(9226) & EndMinutesUpDown.Value
         End If
 
-        If Decimal.Compare(IntervalUpDown.Value, New Decimal(ConstantTable.GetValue(3108))) < ConstantTable.GetValue(3112) Then
-            endText = endText & ResourceStrings.GetString(9232) & IntervalUpDown.Value
+        If Decimal.Compare(EndSecondsUpDown.Value, New Decimal(ConstantTable.GetValue(3108))) < ConstantTable.GetValue(3112) Then
+            endText = endText & ResourceStrings.GetString(9232) & EndSecondsUpDown.Value
         Else
-            endText = endText & ResourceStrings.GetString(9226) & IntervalUpDown.Value
+            endText = endText & ResourceStrings.GetString(9226) & EndSecondsUpDown.Value
         End If
 
         ResultsGrid.CurrentRow.Cells(ConstantTable.GetValue(3116)).Value = startText
@@ -82,7 +82,7 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnLoadDefaults(ByVal sender As Object, ByVal e As EventArgs)
         ResultsGrid.CurrentCell = ResultsGrid.Rows(ResultsGrid.CurrentRow.Index + 1).Cells(1)
-        For Each timeBox As NumericUpDown In New NumericUpDown() {FirstRangeBox, DelayUpDown, CountUpDown, FourthRangeBox, EndInput, IntervalUpDown}
+        For Each timeBox As NumericUpDown In New NumericUpDown() {StartHoursUpDown, StartMinutesUpDown, StartSecondsUpDown, EndHoursUpDown, EndMinutesUpDown, EndSecondsUpDown}
             timeBox.Value = 0
         Next
         NoteBox.Clear()
@@ -129,7 +129,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub ResultsGrid_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
 
         ' Only one key value triggers the deletion. Any exception from the removal, such as when
         ' there is no current row, is ignored.

@@ -23,7 +23,7 @@ Partial Public NotInheritable Class MainForm
         MessageBox.Show(ResourceStrings.GetString(10132))
     End Sub
 
-    Private Sub EnableAveragesWithNotes(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ForwardCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
         ' This only acts while ForwardCheckBox is checked, so clearing it leaves BackwardsCheckBox
         ' as it is.
         If Me.ForwardCheckBox.Checked Then
@@ -31,13 +31,13 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub EnableNotesWithAverages(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BackwardsCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
         If Me.BackwardsCheckBox.Checked Then
             Me.ForwardCheckBox.Checked = CBool(ConstantTable.GetInt32(3532))
         End If
     End Sub
 
-    Private Sub SetTotalsAndHeadersFromCounts(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub FromTopCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
         ' The start-point boxes follow the same rule: checking one sets the other two, and
         ' unchecking changes nothing.
         If Me.FromTopCheckBox.Checked Then
@@ -46,21 +46,21 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub SetCountsAndHeadersFromTotals(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub FromCurrentCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
         If Me.FromCurrentCheckBox.Checked Then
             Me.FromTopCheckBox.Checked = CBool(ConstantTable.GetInt32(3544))
             Me.CurrentCheckBox.Checked = CBool(ConstantTable.GetInt32(3548))
         End If
     End Sub
 
-    Private Sub SetCountsAndTotalsFromHeaders(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CurrentCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
         If Me.CurrentCheckBox.Checked Then
             Me.FromTopCheckBox.Checked = CBool(ConstantTable.GetInt32(3552))
             Me.FromCurrentCheckBox.Checked = CBool(ConstantTable.GetInt32(3556))
         End If
     End Sub
 
-    Private Sub ComputeAndExportSeries(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GoButton_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim number As Double
         Try
             number = CDbl(Me.StartValue.Value)
@@ -76,39 +76,39 @@ Partial Public NotInheritable Class MainForm
         ElseIf (If(Me.FromTopCheckBox.Checked, 1, 0) = ConstantTable.GetInt32(3568)) And (If(Me.FromCurrentCheckBox.Checked, 1, 0) = ConstantTable.GetInt32(3572)) And (If(Me.CurrentCheckBox.Checked, 1, 0) = ConstantTable.GetInt32(3576)) Then
             MessageBox.Show(ResourceStrings.GetString(10341))
         Else
-            Dim text As Double
+            Dim remaining As Double
             Try
-                text = CDbl(Me.StartValue.Value)
+                remaining = CDbl(Me.StartValue.Value)
                 Dim hours As Integer = ConstantTable.GetInt32(3580)
                 Dim minutes As Integer = ConstantTable.GetInt32(3584)
                 Dim seconds As Double = ConstantTable.GetDouble(3588)
                 Dim msec As Integer = ConstantTable.GetInt32(3596)
                 ' Do...Loop While always runs its body once, so this flag is what keeps the
-                ' minutes loop from running when no whole unit can be taken from text.
-                Dim k As Boolean = (If(Not (text >= ConstantTable.GetDouble(3600)), 1, 0) = ConstantTable.GetInt32(3608))
-                If k Then
+                ' minutes loop from running when no whole unit can be taken from what remains.
+                Dim carry As Boolean = (If(Not (remaining >= ConstantTable.GetDouble(3600)), 1, 0) = ConstantTable.GetInt32(3608))
+                If carry Then
                     Do
                         minutes = minutes + ConstantTable.GetInt32(3612)
-                        text = text - ConstantTable.GetDouble(3616)
-                        k = (If(text < ConstantTable.GetDouble(3624), 1, 0) = ConstantTable.GetInt32(3632))
-                    Loop While k
+                        remaining = remaining - ConstantTable.GetDouble(3616)
+                        carry = (If(remaining < ConstantTable.GetDouble(3624), 1, 0) = ConstantTable.GetInt32(3632))
+                    Loop While carry
                 End If
                 ' Format follows the current culture, so this separator must match it. "0.000" always
                 ' writes it, so a whole number of seconds has one too, and the three digits after it
                 ' are the milliseconds.
-                Dim dotPos As Integer = InStr(Format(text, "0.000"), ResourceStrings.GetString(10513), CType(ConstantTable.GetInt32(3636), CompareMethod))
-                seconds = Val(Strings.Left(CStr(text), dotPos - ConstantTable.GetInt32(3640)))
-                msec = CInt(Mid(Format(Math.Round(text, ConstantTable.GetInt32(3644)), "0.000"), dotPos + ConstantTable.GetInt32(3648)))
+                Dim dotPos As Integer = InStr(Format(remaining, "0.000"), ResourceStrings.GetString(10513), CType(ConstantTable.GetInt32(3636), CompareMethod))
+                seconds = Val(Strings.Left(CStr(remaining), dotPos - ConstantTable.GetInt32(3640)))
+                msec = CInt(Mid(Format(Math.Round(remaining, ConstantTable.GetInt32(3644)), "0.000"), dotPos + ConstantTable.GetInt32(3648)))
                 ' The same guard as above applies to the hours loop. Minutes are only carried into
-                ' hours after seconds and msec have been read, so the carry never changes the text
+                ' hours after seconds and msec have been read, so the carry never changes the value
                 ' they come from.
-                k = (If(minutes < ConstantTable.GetInt32(3652), 1, 0) = ConstantTable.GetInt32(3656))
-                If k Then
+                carry = (If(minutes < ConstantTable.GetInt32(3652), 1, 0) = ConstantTable.GetInt32(3656))
+                If carry Then
                     Do
                         hours = hours + ConstantTable.GetInt32(3660)
                         minutes = minutes - ConstantTable.GetInt32(3664)
-                        k = (If(minutes < ConstantTable.GetInt32(3668), 1, 0) = ConstantTable.GetInt32(3672))
-                    Loop While k
+                        carry = (If(minutes < ConstantTable.GetInt32(3668), 1, 0) = ConstantTable.GetInt32(3672))
+                    Loop While carry
                 End If
                 MessageBox.Show(hours & ResourceStrings.GetString(9226) & minutes & ResourceStrings.GetString(9226) & seconds & ResourceStrings.GetString(9226) & msec)
             Catch ex As Exception

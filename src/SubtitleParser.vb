@@ -41,7 +41,7 @@ Public Class SubtitleParser
     ''' <summary>
     ''' The CRLF-separated words of the stored list, without the empty piece after the last CRLF.
     ''' </summary>
-    Public Function sPlit(ByVal text As String) As ArrayList
+    Public Function Split(ByVal text As String) As ArrayList
         Dim words As New ArrayList(Strings.Split(text, vbCrLf))
         If words(words.Count - 1) = "" Then words.RemoveAt(words.Count - 1)
         Return words

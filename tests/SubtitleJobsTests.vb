@@ -32,12 +32,12 @@ Public Class SubtitleJobsTests
     <Fact>
     Public Sub AddFillsTheCurrentRowThenReadiesTheNext()
         Using form As MainForm = OpenFile(WriteFile(Sample))
-            form.FirstRangeBox.Value = 1
-            form.DelayUpDown.Value = 2
-            form.CountUpDown.Value = 30
-            form.FourthRangeBox.Value = 10
-            form.EndInput.Value = 20
-            form.IntervalUpDown.Value = 3
+            form.StartHoursUpDown.Value = 1
+            form.StartMinutesUpDown.Value = 2
+            form.StartSecondsUpDown.Value = 30
+            form.EndHoursUpDown.Value = 10
+            form.EndMinutesUpDown.Value = 20
+            form.EndSecondsUpDown.Value = 3
             form.NoteBox.Text = "Note"
             form.AddButton.PerformClick()
             Assert.Equal("1|01:02:30|10:20:03|Note", Lines(form.ResultsGrid)(0))
